@@ -38,7 +38,7 @@ Module modHighlight
 
     Private Sub HighlightLine(ByVal Line As String, ByVal rtf As System.Text.StringBuilder)
         Dim p As Integer = 0
-        Dim firstWord As Boolean = True   ' no name seen yet: a label may still come
+        Dim firstWord As Boolean = True   ' no word seen yet: a label may still come
         Dim mnemonicDone As Boolean = False
 
         Do While p < Line.Length
