@@ -34,7 +34,7 @@ Public Class frmMain
                 ' on this thread.
                 System.Windows.Forms.Application.DoEvents()
 
-                Dim f As New System.IO.FileStream(.FileName, IO.FileMode.Open)
+                Dim f As New System.IO.FileStream(.FileName, IO.FileMode.Open, IO.FileAccess.Read)
                 Dim FileContent As New System.IO.StreamReader(f)
                 Dim s As String = FileContent.ReadToEnd()
 
