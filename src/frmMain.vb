@@ -16,7 +16,7 @@ Public Class frmMain
         ' In VB an empty string equals Nothing, so an empty selection is skipped.
         If txtMain.SelectedText <> Nothing Then
             ' Each LF becomes CRLF on the clipboard.
-            Clipboard.SetText(txtMain.SelectedText.Replace(Microsoft.VisualBasic.Chr(10), vbNewLine))
+            Clipboard.SetText(txtMain.SelectedText.Replace(vbLf, vbNewLine))
         End If
     End Sub
 
