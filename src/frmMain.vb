@@ -36,9 +36,8 @@ Public Class frmMain
 
                 Dim f As New System.IO.FileStream(.FileName, IO.FileMode.Open, IO.FileAccess.Read)
                 Dim FileContent As New System.IO.StreamReader(f)
-                Dim s As String = FileContent.ReadToEnd()
 
-                txtMain.Rtf = HighlightWholeText(s)
+                txtMain.Rtf = HighlightWholeText(FileContent.ReadToEnd())
 
 
                 f.Close()
