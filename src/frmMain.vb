@@ -1,6 +1,6 @@
 Public Class frmMain
     Private Sub barZoomIn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles barZoomIn.Click
-        ' Steps of 0.5 stop at 64.0, the RichTextBox zoom limit; zooming out stops at 0.5.
+        ' Steps of 0.5 stop at 63.5, the last below the RichTextBox zoom limit of 64.0; zooming out stops at 0.5.
         If txtMain.ZoomFactor < 63.5F Then
             txtMain.ZoomFactor += 0.5F
         End If
