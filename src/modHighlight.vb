@@ -25,7 +25,7 @@ Module modHighlight
     ''' <summary>Returns the text as a whole RTF document, highlighted for x86 assembler.</summary>
     Public Function HighlightWholeText(ByVal Text As String) As String
         Dim rtf As New System.Text.StringBuilder(RtfHeader)
-        Dim lines() As String = Text.Replace(vbCrLf, vbLf).Split(Chr(10))
+        Dim lines() As String = Text.Replace(vbCrLf, vbLf).Split(ControlChars.Lf)
 
         For i As Integer = 0 To lines.Length - 1
             If i > 0 Then rtf.Append("\par" & vbCrLf)
